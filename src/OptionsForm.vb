@@ -1,0 +1,3 @@
+Public Class OptionsForm
+
+End Class

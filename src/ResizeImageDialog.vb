@@ -1,0 +1,3 @@
+Public Class ResizeImageDialog
+
+End Class
