@@ -447,7 +447,7 @@ Public Class MainForm
 
     End Sub
 
-    Private Sub TabCell_Selected(ByVal sender As System.Object, ByVal e As System.Windows.Forms.TabControlEventArgs)
+    Private Sub TabCell_Selected(ByVal sender As System.Object, ByVal e As System.Windows.Forms.TabControlEventArgs) Handles TabCell.Selected
 
         If TabCell.TabPages.Count > 1 Then
 
@@ -457,7 +457,7 @@ Public Class MainForm
 
     End Sub
 
-    Private Sub TabCell_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub TabCell_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TabCell.SelectedIndexChanged
 
         If TabCell.TabPages.Count > 1 Then
 
