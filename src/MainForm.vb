@@ -488,7 +488,15 @@ Public Class MainForm
 
         ElseIf TabCell.TabPages.Count < 3 Then
 
-            ' Reached with zero or one tab.
+            ' Reached with zero or one tab, also while a closed tab is being removed, when
+            ' SelectedImageBox may still name the closed page, so the key is taken from the tab
+            ' shown before any page is read. With no tabs, SelectedIndex is -1, so this sets 0 and
+            ' there is no page to read.
+            SelectedImageBox = TabCell.SelectedIndex + 1
+            If SelectedImageBox = 0 Then
+                Return
+            End If
+
             If Files.Item(SelectedImageBox).ZoomLevel = 3 Then
                 ToolStripButton5.Enabled = False
             ElseIf Files.Item(SelectedImageBox).ZoomLevel = -3 Then
@@ -499,10 +507,6 @@ Public Class MainForm
                 ToolStripButton5.Enabled = True
 
             End If
-
-
-            ' With no tabs, SelectedIndex is -1, so this sets 0.
-            SelectedImageBox = TabCell.SelectedIndex + 1
 
 
             Return
