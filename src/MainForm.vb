@@ -49,6 +49,9 @@ Public Class MainForm
     Private Sub MainForm_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
 
         If My.Application.CommandLineArgs.Count > 0 Then
+            Dim s As New ImagePage(My.Application.CommandLineArgs.Item(0))
+            Files.Add(s)
+            TabCell.TabPages.Add(s)
             Files.Item(SelectedImageBox).OriginalImage = Image.FromFile(My.Application.CommandLineArgs.Item(0))
             Files.Item(SelectedImageBox).ImageBox.Image = Image.FromFile(My.Application.CommandLineArgs.Item(0))
 
