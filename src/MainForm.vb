@@ -46,6 +46,16 @@ Public Class MainForm
         TabCell.ItemSize = sz
     End Sub
 
+    ''' <summary>
+    ''' Under Mono a late window-position message moves ToolStrip2 back to the top row after every
+    ''' layout, where it hides behind MenuStrip1, so it is put back below the menu whenever it moves.
+    ''' </summary>
+    Private Sub ToolStrip2_LocationChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStrip2.LocationChanged
+        If ToolStrip2.Top < MenuStrip1.Bottom Then
+            ToolStrip2.Top = MenuStrip1.Bottom
+        End If
+    End Sub
+
     Private Sub MainForm_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
 
         If My.Application.CommandLineArgs.Count > 0 Then
