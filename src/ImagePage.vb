@@ -15,10 +15,11 @@ Public Class ImagePage
         Me.Text = IO.Path.GetFileName(fileName)
 
         ' AutoSize paints nothing for 24-bit images under Mono, so the box fills the page and
-        ' centres the image instead.
+        ' centres the image instead. The image is a 32-bit copy, as Mono crashes when it rotates
+        ' a 24-bit image (every JPEG) that has been painted.
         ImageBox.Dock = DockStyle.Fill
         ImageBox.SizeMode = PictureBoxSizeMode.CenterImage
-        ImageBox.Image = Image.FromFile(fileName)
+        ImageBox.Image = New Bitmap(Image.FromFile(fileName))
         Me.Controls.Add(ImageBox)
     End Sub
 

@@ -62,8 +62,9 @@ Public Class MainForm
             Dim s As New ImagePage(My.Application.CommandLineArgs.Item(0))
             Files.Add(s)
             TabCell.TabPages.Add(s)
-            Files.Item(SelectedImageBox).OriginalImage = Image.FromFile(My.Application.CommandLineArgs.Item(0))
-            Files.Item(SelectedImageBox).ImageBox.Image = Image.FromFile(My.Application.CommandLineArgs.Item(0))
+            ' 32-bit copies, as in ImagePage, so that they can be rotated under Mono.
+            Files.Item(SelectedImageBox).OriginalImage = New Bitmap(Image.FromFile(My.Application.CommandLineArgs.Item(0)))
+            Files.Item(SelectedImageBox).ImageBox.Image = New Bitmap(Image.FromFile(My.Application.CommandLineArgs.Item(0)))
 
             SaveImageAsToolStripMenuItem.Enabled = True
             ToolStripButton3.Enabled = True
@@ -117,7 +118,8 @@ Public Class MainForm
                     SelectedImageBox = 1
                 End If
 
-                Files.Item(SelectedImageBox).OriginalImage = Image.FromFile(fInfo.FullName)
+                ' A 32-bit copy, as in ImagePage, so that it can be rotated under Mono.
+                Files.Item(SelectedImageBox).OriginalImage = New Bitmap(Image.FromFile(fInfo.FullName))
                 s.Text = fInfo.Name
                 Me.Text = fInfo.Name & " - Image Viewer"
                 currentPosition = currentPosition + 1
