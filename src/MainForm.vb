@@ -178,7 +178,10 @@ Public Class MainForm
             ElseIf SaveImage.FilterIndex = 2 Then
                 CurrentImage.Save(SaveImage.FileName, ImageFormat.Gif)
             ElseIf SaveImage.FilterIndex = 3 Then
-                CurrentImage.Save(SaveImage.FileName, ImageFormat.Icon)
+                ' There is no icon encoder, so the image is made into an icon, which writes its own.
+                Using IconFile As New FileStream(SaveImage.FileName, FileMode.Create)
+                    MakeIcon(CurrentImage, 256, True).Save(IconFile)
+                End Using
             ElseIf SaveImage.FilterIndex = 4 Then
                 CurrentImage.Save(SaveImage.FileName, ImageFormat.Jpeg)
             ElseIf SaveImage.FilterIndex = 5 Then
@@ -270,17 +273,17 @@ Public Class MainForm
         Dim origionalH, origionalW As Integer
 
 
-        origionalH = Files.Item(TabCell.SelectedIndex).ImageBox.Height
-        origionalW = Files.Item(TabCell.SelectedIndex).ImageBox.Width
+        origionalH = Files.Item(SelectedImageBox).ImageBox.Height
+        origionalW = Files.Item(SelectedImageBox).ImageBox.Width
 
 
-        ResizeImageDialog.WBox.Text = origionalH.ToString
-        ResizeImageDialog.HBox.Text = origionalW.ToString
+        ResizeImageDialog.WBox.Text = origionalW.ToString
+        ResizeImageDialog.HBox.Text = origionalH.ToString
 
 
         If ResizeImageDialog.ShowDialog = Windows.Forms.DialogResult.OK Then
-            Dim currentImage As Bitmap = Files.Item(TabCell.SelectedIndex).ImageBox.Image
-            Dim bm As New Bitmap(origionalH, origionalW)
+            Dim currentImage As Bitmap = Files.Item(SelectedImageBox).ImageBox.Image
+            Dim bm As New Bitmap(CInt(ResizeImageDialog.WBox.Text), CInt(ResizeImageDialog.HBox.Text))
             ' Make a Graphics object to do the resizing.
             Dim gr_dest As Graphics = Graphics.FromImage(bm)
             ' Draw the picture onto the destination bitmap.
@@ -291,9 +294,9 @@ Public Class MainForm
             ' Release Resources used by the graphics object.
             gr_dest.Dispose()
 
-            Files.Item(TabCell.SelectedIndex).ImageBox.Image = bm
-            Files.Item(TabCell.SelectedIndex).ImageBox.Height = bm.Height
-            Files.Item(TabCell.SelectedIndex).ImageBox.Width = bm.Width
+            Files.Item(SelectedImageBox).ImageBox.Image = bm
+            Files.Item(SelectedImageBox).ImageBox.Height = bm.Height
+            Files.Item(SelectedImageBox).ImageBox.Width = bm.Width
 
         End If
 
@@ -457,8 +460,14 @@ Public Class MainForm
         gr_dest = Graphics.FromImage(newBitmap)
         gr_dest.InterpolationMode = InterpolationMode.HighQualityBicubic
 
+        Dim previousImage As Image = Files.Item(SelectedImageBox).ImageBox.Image
         Files.Item(SelectedImageBox).ImageBox.Image = Nothing
         Files.Item(SelectedImageBox).ImageBox.Image = newBitmap
+        gr_dest.Dispose()
+        ' OriginalImage is shown at level 0 and zoomed from, so only earlier copies are released.
+        If previousImage IsNot OriginalImage Then
+            previousImage.Dispose()
+        End If
 
     End Sub
 
@@ -490,8 +499,10 @@ Public Class MainForm
             ' Sets the zoom buttons to match the limits of the newly selected page.
             If Files.Item(SelectedImageBox).ZoomLevel = 3 Then
                 ToolStripButton5.Enabled = False
+                ToolStripButton6.Enabled = True
             ElseIf Files.Item(SelectedImageBox).ZoomLevel = -3 Then
                 ToolStripButton6.Enabled = False
+                ToolStripButton5.Enabled = True
 
             Else
                 ToolStripButton6.Enabled = True
@@ -514,8 +525,10 @@ Public Class MainForm
 
             If Files.Item(SelectedImageBox).ZoomLevel = 3 Then
                 ToolStripButton5.Enabled = False
+                ToolStripButton6.Enabled = True
             ElseIf Files.Item(SelectedImageBox).ZoomLevel = -3 Then
                 ToolStripButton6.Enabled = False
+                ToolStripButton5.Enabled = True
 
             Else
                 ToolStripButton6.Enabled = True

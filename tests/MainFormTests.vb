@@ -202,6 +202,30 @@ Public Class MainFormTests
             Assert.Equal(ImageFormat.Jpeg, saved.RawFormat)
             Assert.Equal(New Size(250, 125), saved.Size)
         End Using
+
+        ' Icons have no encoder of their own, so the icon filter must still write icon data.
+        target = IO.Path.Combine(Folder, "saved.ico")
+        AnswerFileDialog(3, target)
+        Form.SaveImageAsToolStripMenuItem.PerformClick()
+        Assert.Equal({0, 0, 1, 0}, IO.File.ReadAllBytes(target).Take(4).Select(Function(b) CInt(b)))
+    End Sub
+
+    <Fact>
+    Public Sub Resize_OffersTheBoxSizeAndScalesTheShownImageToTheEnteredOne()
+        StartForm()
+        OpenImages(MakeImage("a.png", 200, 100))
+        Dim offered As Size
+        WhenDialogShows(Sub(d)
+                            Dim dialog = CType(d, Image_Viewer.ResizeImageDialog)
+                            offered = New Size(CInt(dialog.WBox.Text), CInt(dialog.HBox.Text))
+                            dialog.WBox.Text = "80"
+                            dialog.HBox.Text = "30"
+                            dialog.OK_Button.PerformClick()
+                        End Sub)
+        Form.ToolStripDropDownButton1.PerformClick()
+
+        Assert.Equal(Page(0).ImageBox.Size, offered)
+        Assert.Equal(New Size(80, 30), Shown().Size)
     End Sub
 
     <Fact>
