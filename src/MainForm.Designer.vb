@@ -41,7 +41,7 @@ Partial Class MainForm
         Me.ToolStripButton4 = New System.Windows.Forms.ToolStripButton()
         Me.ToolStripButton6 = New System.Windows.Forms.ToolStripButton()
         Me.ToolStripButton5 = New System.Windows.Forms.ToolStripButton()
-        Me.ToolStripDropDownButton1 = New System.Windows.Forms.ToolStripButton()
+        Me.ResizeToolStripButton = New System.Windows.Forms.ToolStripButton()
         Me.OpenImage = New System.Windows.Forms.OpenFileDialog()
         Me.ToolTip1 = New System.Windows.Forms.ToolTip(Me.components)
         Me.StatusStrip1 = New System.Windows.Forms.StatusStrip()
@@ -203,7 +203,7 @@ Partial Class MainForm
         '
         Me.ToolStrip2.Dock = System.Windows.Forms.DockStyle.None
         Me.ToolStrip2.GripStyle = System.Windows.Forms.ToolStripGripStyle.Hidden
-        Me.ToolStrip2.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripButton3, Me.ToolStripButton4, Me.ToolStripButton6, Me.ToolStripButton5, Me.ToolStripDropDownButton1})
+        Me.ToolStrip2.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripButton3, Me.ToolStripButton4, Me.ToolStripButton6, Me.ToolStripButton5, Me.ResizeToolStripButton})
         Me.ToolStrip2.Location = New System.Drawing.Point(0, 24)
         Me.ToolStrip2.Name = "ToolStrip2"
         Me.ToolStrip2.RenderMode = System.Windows.Forms.ToolStripRenderMode.System
@@ -251,16 +251,16 @@ Partial Class MainForm
         Me.ToolStripButton5.Text = "Zoom In"
         Me.ToolStripButton5.ToolTipText = "Zoom In 25%"
         '
-        'ToolStripDropDownButton1
+        'ResizeToolStripButton
         '
-        Me.ToolStripDropDownButton1.Alignment = System.Windows.Forms.ToolStripItemAlignment.Right
-        Me.ToolStripDropDownButton1.Enabled = False
-        Me.ToolStripDropDownButton1.Image = Global.Image_Viewer.My.Resources.Resources.image
-        Me.ToolStripDropDownButton1.ImageTransparentColor = System.Drawing.Color.Magenta
-        Me.ToolStripDropDownButton1.Name = "ToolStripDropDownButton1"
-        Me.ToolStripDropDownButton1.Size = New System.Drawing.Size(58, 22)
-        Me.ToolStripDropDownButton1.Text = "Resize"
-        Me.ToolStripDropDownButton1.Visible = False
+        Me.ResizeToolStripButton.Alignment = System.Windows.Forms.ToolStripItemAlignment.Right
+        Me.ResizeToolStripButton.Enabled = False
+        Me.ResizeToolStripButton.Image = Global.Image_Viewer.My.Resources.Resources.image
+        Me.ResizeToolStripButton.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.ResizeToolStripButton.Name = "ResizeToolStripButton"
+        Me.ResizeToolStripButton.Size = New System.Drawing.Size(58, 22)
+        Me.ResizeToolStripButton.Text = "Resize"
+        Me.ResizeToolStripButton.Visible = False
         '
         'OpenImage
         '
@@ -332,7 +332,7 @@ Partial Class MainForm
     Friend WithEvents OpenImage As System.Windows.Forms.OpenFileDialog
     Friend WithEvents ExitToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents Panel1 As System.Windows.Forms.Panel
-    Friend WithEvents ToolStripDropDownButton1 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ResizeToolStripButton As System.Windows.Forms.ToolStripButton
     Friend WithEvents CloseTabButton As System.Windows.Forms.Button
     Friend WithEvents FileToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents OpenImageToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem

@@ -71,7 +71,7 @@ Public Class MainForm
             ToolStripButton4.Enabled = True
             ToolStripButton5.Enabled = True
             ToolStripButton6.Enabled = True
-            ToolStripDropDownButton1.Enabled = True
+            ResizeToolStripButton.Enabled = True
         End If
 
         ' Only size and maximized state are restored here; the location comes from the Window_Loc
@@ -100,7 +100,7 @@ Public Class MainForm
         My.Settings.Save()
     End Sub
 
-    Private Sub OpenToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OpenImageToolStripMenuItem.Click
+    Private Sub OpenImageToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OpenImageToolStripMenuItem.Click
 
         If OpenImage.ShowDialog = Windows.Forms.DialogResult.OK Then
             Dim currentPosition As Integer = 0
@@ -152,13 +152,13 @@ Public Class MainForm
             ToolStripButton4.Enabled = True
             ToolStripButton5.Enabled = True
             ToolStripButton6.Enabled = True
-            ToolStripDropDownButton1.Enabled = True
+            ResizeToolStripButton.Enabled = True
 
         End If
 
     End Sub
 
-    Private Sub SaveToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveImageAsToolStripMenuItem.Click
+    Private Sub SaveImageAsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveImageAsToolStripMenuItem.Click
 
         Dim SaveImage As New SaveFileDialog
 
@@ -269,7 +269,7 @@ Public Class MainForm
         End If
     End Sub
 
-    Private Sub ToolStripDropDownButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripDropDownButton1.Click
+    Private Sub ResizeToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ResizeToolStripButton.Click
         Dim origionalH, origionalW As Integer
 
 
@@ -567,7 +567,7 @@ Public Class MainForm
             ToolStripButton4.Enabled = False
             ToolStripButton5.Enabled = False
             ToolStripButton6.Enabled = False
-            ToolStripDropDownButton1.Enabled = False
+            ResizeToolStripButton.Enabled = False
 
         End If
 

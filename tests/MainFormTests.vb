@@ -222,7 +222,7 @@ Public Class MainFormTests
                             dialog.HBox.Text = "30"
                             dialog.OK_Button.PerformClick()
                         End Sub)
-        Form.ToolStripDropDownButton1.PerformClick()
+        Form.ResizeToolStripButton.PerformClick()
 
         Assert.Equal(Page(0).ImageBox.Size, offered)
         Assert.Equal(New Size(80, 30), Shown().Size)
