@@ -145,7 +145,7 @@ Public Class MainForm
             TabCell.ItemSize = sz
 
             ' A freshly opened page starts at zoom level 0, which is 100 percent.
-            Files.Item(SelectedImageBox).zoomlevel = 0
+            Files.Item(SelectedImageBox).ZoomLevel = 0
 
             SaveImageAsToolStripMenuItem.Enabled = True
             ToolStripButton3.Enabled = True
@@ -270,15 +270,15 @@ Public Class MainForm
     End Sub
 
     Private Sub ResizeToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ResizeToolStripButton.Click
-        Dim origionalH, origionalW As Integer
+        Dim originalH, originalW As Integer
 
 
-        origionalH = Files.Item(SelectedImageBox).ImageBox.Height
-        origionalW = Files.Item(SelectedImageBox).ImageBox.Width
+        originalH = Files.Item(SelectedImageBox).ImageBox.Height
+        originalW = Files.Item(SelectedImageBox).ImageBox.Width
 
 
-        ResizeImageDialog.WBox.Text = origionalW.ToString
-        ResizeImageDialog.HBox.Text = origionalH.ToString
+        ResizeImageDialog.WBox.Text = originalW.ToString
+        ResizeImageDialog.HBox.Text = originalH.ToString
 
 
         If ResizeImageDialog.ShowDialog = Windows.Forms.DialogResult.OK Then
