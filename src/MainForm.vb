@@ -103,16 +103,15 @@ Public Class MainForm
     Private Sub OpenImageToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OpenImageToolStripMenuItem.Click
 
         If OpenImage.ShowDialog = Windows.Forms.DialogResult.OK Then
-            Dim currentPosition As Integer = 0
             For Each file As String In OpenImage.FileNames
-                Dim s As New ImagePage(OpenImage.FileNames.GetValue(currentPosition))
+                Dim s As New ImagePage(file)
                 Files.Add(s)
                 TabCell.TabPages.Add(s)
                 ' Each new tab is selected in turn, so the last file opened ends up shown and
                 ' named in the title.
                 TabCell.SelectedTab = s
 
-                Dim fInfo As New FileInfo(OpenImage.FileNames.GetValue(currentPosition))
+                Dim fInfo As New FileInfo(file)
                 ' Files is one-based, so an index of 0 would fail.
                 If SelectedImageBox = 0 Then
                     SelectedImageBox = 1
@@ -122,10 +121,8 @@ Public Class MainForm
                 Files.Item(SelectedImageBox).OriginalImage = New Bitmap(Image.FromFile(fInfo.FullName))
                 s.Text = fInfo.Name
                 Me.Text = fInfo.Name & " - Image Viewer"
-                currentPosition = currentPosition + 1
             Next
 
-            currentPosition = 0
             CloseTabButton.Visible = True
             Dim loc As New Point
             Dim sz As New Size
@@ -456,7 +453,7 @@ Public Class MainForm
         Dim OriginalImage As Image = Files.Item(SelectedImageBox).OriginalImage
         ' An 800x600 original at 75 gives 600x450. Both sides are rounded, so a width of 301 at 25
         ' gives 75.
-        newBitmap = New Bitmap(OriginalImage, CInt(Convert.ToInt32(OriginalImage.Width * ZoomValue) / 100), Convert.ToInt32(OriginalImage.Height * ZoomValue / 100))
+        newBitmap = New Bitmap(OriginalImage, CInt(OriginalImage.Width * ZoomValue / 100), CInt(OriginalImage.Height * ZoomValue / 100))
         gr_dest = Graphics.FromImage(newBitmap)
         gr_dest.InterpolationMode = InterpolationMode.HighQualityBicubic
 
